@@ -1,0 +1,29 @@
+namespace ElroRix {
+    internal sealed partial class _DSKNetResourceEvents_EventProvider : _DSKNetResourceEvents_Event, System.IDisposable {
+        private System.Runtime.InteropServices.ComTypes.IConnectionPointContainer m_ConnectionPointContainer;
+        private System.Collections.ArrayList m_aEventSinkHelpers;
+        private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
+        private void Init() {
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = default(System.Runtime.InteropServices.ComTypes.IConnectionPoint);
+            System.Guid eventsInterfaceId = new System.Guid(0x10ab0038, 0x7d7b, 0x4635, new byte[8] {
+                0x9a, 0x8a, 0x23, 0x81, 0x69, 0xc1, 0x83, 0x62
+            });
+            // A failing lookup surfaces as an exception, so the fields below stay unset.
+            m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out connectionPoint);
+            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)connectionPoint;
+            m_aEventSinkHelpers = new System.Collections.ArrayList();
+        }
+
+        public _DSKNetResourceEvents_EventProvider(object container) {
+            // The cast fails at once if the object offers no connection points; finding the
+            // connection point is deferred to Init.
+            m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
+        }
+
+        public void Dispose() {
+            Finalize();
+            // Cleanup has already run, so the runtime must not finalize this object again.
+            System.GC.SuppressFinalize(this);
+        }
+    }
+}
