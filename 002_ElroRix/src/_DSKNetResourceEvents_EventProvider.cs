@@ -20,6 +20,14 @@ namespace ElroRix {
             m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer)container;
         }
 
+        public void Finalize() {
+            if (m_ConnectionPoint != null) {
+                foreach (_DSKNetResourceEvents_SinkHelper sinkHelper in m_aEventSinkHelpers) {
+                    m_ConnectionPoint.Unadvise(sinkHelper.m_dwCookie);
+                }
+            }
+        }
+
         public void Dispose() {
             Finalize();
             // Cleanup has already run, so the runtime must not finalize this object again.
