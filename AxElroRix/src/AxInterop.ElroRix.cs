@@ -19,8 +19,7 @@ namespace AxElroRix {
             if ((this.ocx == null)) {
                 throw new System.Windows.Forms.AxHost.InvalidActiveXStateException("NetShareEnum", System.Windows.Forms.AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            int returnValue = ((int)(this.ocx.NetShareEnum(strServerName, ref pvarNetShareInfo)));
-            return returnValue;
+            return this.ocx.NetShareEnum(strServerName, ref pvarNetShareInfo);
         }
         
         protected override void CreateSink() {
