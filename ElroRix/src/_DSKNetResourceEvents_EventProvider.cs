@@ -4,13 +4,11 @@ namespace ElroRix {
         private System.Collections.ArrayList m_aEventSinkHelpers;
         private System.Runtime.InteropServices.ComTypes.IConnectionPoint m_ConnectionPoint;
         private void Init() {
-            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint = default(System.Runtime.InteropServices.ComTypes.IConnectionPoint);
-            System.Guid eventsInterfaceId = new System.Guid(0x10ab0038, 0x7d7b, 0x4635, new byte[8] {
-                0x9a, 0x8a, 0x23, 0x81, 0x69, 0xc1, 0x83, 0x62
-            });
+            System.Runtime.InteropServices.ComTypes.IConnectionPoint connectionPoint;
+            System.Guid eventsInterfaceId = typeof(_DSKNetResourceEvents).GUID;
             // A failing lookup surfaces as an exception, so the fields below stay unset.
             m_ConnectionPointContainer.FindConnectionPoint(ref eventsInterfaceId, out connectionPoint);
-            m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint)connectionPoint;
+            m_ConnectionPoint = connectionPoint;
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
 
