@@ -121,8 +121,8 @@ Public Class Form1
     ''' <summary>
     ''' Unknown type codes yield an empty description.
     ''' </summary>
-    Private Sub GetTypeDescription(ByVal dbType As Long, ByRef strDescr As String)
-        Select Case dbType
+    Private Sub GetTypeDescription(ByVal lngType As Long, ByRef strDescr As String)
+        Select Case lngType
             Case 0
                 strDescr = "Disk drive"
             Case 1
